@@ -48,11 +48,11 @@ Partial Public Class JLCII
     End Sub
 
     Private Sub V1select_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles V1select.SelectedIndexChanged
-
+        JLTS()
     End Sub
 
     Private Sub V2select_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles V2select.SelectedIndexChanged
-
+        JLTS()
     End Sub
 
 End Class

@@ -9,14 +9,84 @@ Partial Public Class JLCII
     Inherits System.Windows.Forms.Form
 
     Private Sub JLog20select_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles JLog20select.SelectedIndexChanged
+        JLTS()
     End Sub
 
 
+    ''' <summary>
+    ''' Sets jlogtype from the hardware type and its firmware list. JLog2 counts by version only
+    ''' while V2select is shown; with JLog2select shown, and for any other text, it is 0.
+    ''' </summary>
     Private Sub JLTS()
         Dim T As Color
 
+        jlogtype = 0
+        If Tselect.Text = "JLog1" Then
+            Select Case V1select.SelectedIndex
+                Case 0 : jlogtype = 124
+                Case 1 : jlogtype = 127
+                Case 2 : jlogtype = 1278
+            End Select
+        ElseIf Tselect.Text = "JLog2" And V2select.Visible Then
+            Select Case V2select.SelectedIndex
+                Case 0 : jlogtype = 231
+                Case 1 : jlogtype = 232
+                Case 2 : jlogtype = 2330
+            End Select
+        ElseIf Tselect.Text = "[DEV]" Then
+            Select Case JLog20select.SelectedIndex
+                Case 0 : jlogtype = 23310
+                Case 1 : jlogtype = 23311
+            End Select
+        ElseIf Tselect.Text = "[CMT]" Then
+            jlogtype = 999
+        End If
     End Sub
+
+    ''' <summary>
+    ''' Restores the variant of the line just read. Field 47 holds the code that showline writes
+    ''' there: CT, or pCT for the MEZON entries. The codes follow the order of JLog2select's items;
+    ''' 99, a missing field or a code no item yields selects "none selected".
+    ''' </summary>
+    Private Sub recognize_jlogtype()
+        Dim codes() As Integer = {99, 99, 111, 121, 41, 51, 31, 112, 122, 42, 52, 32, 113, 123, 43, 53, 33, 114, 124, 44, 54, 34, _
+                                  115, 125, 45, 55, 35, 116, 126, 46, 56, 36, 118, 128, 48, 58, 38}
+        Dim fields() As String = Split(conflineRead, ",")
+        Dim code As Integer = 99
+        If UBound(fields) >= 47 Then code = Val(fields(47))
+        Dim i As Integer = Array.IndexOf(codes, code)
+        If i < 0 Then i = 0
+
+        Tselect.Text = "JLog2"
+        Tselect.Visible = False
+        V2select.Visible = False
+        JLog2select.Visible = True
+        JLTS()
+        ' As in the self-reset of JLog2select_SelectedIndexChanged, "none selected" comes first, so
+        ' the handler runs even when the entry is already selected.
+        readCT = True
+        readselect1 = True
+        JLog2select.SelectedIndex = 0
+        JLog2select.SelectedIndex = i
+        readCT = False
+    End Sub
+
+    ''' <summary>
+    ''' The JIVE baud correction works only at 9600 baud. At any other rate it is disabled, and a
+    ''' correction other than 0 is set back to 0, told once per read.
+    ''' </summary>
     Private Sub jbchandler()
+        jbcena = (baud = 9600)
+        BaudrateCorr.Enabled = jbcena
+        Label96.Enabled = jbcena
+        If Not jbcena And BaudrateCorr.Value <> 0 Then
+            BaudrateCorr.Value = 0
+            If Not jbcmsgshown Then
+                MsgBox("Die Baudratenkorrektur wirkt nur bei ""JIVE"" bzw. 9600 Baud und wurde auf 0 gesetzt." & vbLf & _
+                       "The baud rate correction is effective only with ""JIVE"" or 9600 baud and was set to 0.")
+                jbcmsgshown = True
+            End If
+        End If
     End Sub
 
     Private Sub BaudrateCorr_ValueChanged(sender As System.Object, e As System.EventArgs) Handles BaudrateCorr.ValueChanged

@@ -321,7 +321,7 @@ Partial Public Class JLCII
         If JLog2select.Text <> "none selected" And JLog2select.Text <> "--------------------" Then
             If Not Label100.Visible Then Label100.Visible = True Else Label100.Visible = False
             ' Label113 blinks only while at least one of the version buttons is visible.
-            If FULLbutton.Visible Or GWbutton.Visible Or LObutton.Visible Or FULLbutton.Visible Then
+            If iFULLbutton.Visible Or GWbutton.Visible Or LObutton.Visible Or FULLbutton.Visible Then
                 If Not Label113.Visible Then Label113.Visible = True Else Label113.Visible = False
             End If
         End If

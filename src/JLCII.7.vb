@@ -441,7 +441,7 @@ Partial Class JLCII
         ratiobutton.Enabled = False
         ratiobutton.Checked = False
         Label113.Visible = False
-
+        readCT = False
 
     End Sub
 

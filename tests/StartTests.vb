@@ -1,0 +1,35 @@
+Imports System.IO
+
+''' <summary>Job 1 (start), job 2 (variant) and job 24 (save).</summary>
+Public Class StartTests
+
+    <Fact>
+    Sub StartShowsNoticeThenStartLine()
+        Using ui As New Ui()
+            Assert.Single(ui.Boxes)
+            Assert.Contains("Hilfe-Funktionen", ui.Boxes(0))
+            Assert.True(ui.Form.Visible)
+            Assert.Equal("99", ui.F(47))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub VariantPutsItsCodeIntoField47()
+        Using ui As New Ui()
+            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE HoTTv4")
+            Assert.Equal("112", ui.F(47))
+            Assert.StartsWith("R112", ui.Form.Sdescriptor.Text)
+            ui.Pick(ui.Form.JLog2select, "    JLog2.6 MEZON HoTTv4")
+            Assert.Equal("32", ui.F(47))
+        End Using
+    End Sub
+
+    <Fact>
+    Sub SaveWritesTheLine()
+        Using ui As New Ui()
+            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            Dim text As String = ui.Save()
+            Assert.Equal(ui.Form.line.Text & Environment.NewLine, text)
+        End Using
+    End Sub
+End Class

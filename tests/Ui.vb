@@ -1,0 +1,92 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports WindowsApplication1
+
+''' <summary>
+''' Starts the program's form as the README does and drives it as a user would. While an action
+''' runs, a timer answers every box the form opens: a message box with OK (or Yes), a file dialog
+''' with the name in FileName, any other form through OnForm.
+''' </summary>
+Friend Class Ui
+    Implements IDisposable
+
+    Public ReadOnly Form As JLCII
+    Public ReadOnly Boxes As New List(Of String)
+    Public FileName As String
+    Public OnForm As Action(Of Form)
+    Private WithEvents Answer As New Timer With {.Interval = 30}
+
+    Sub New()
+        Form = New JLCII()
+        Run(Sub() Form.Show())
+    End Sub
+
+    Sub Run(action As Action)
+        Answer.Start()
+        Try
+            action()
+            Application.DoEvents()
+        Finally
+            Answer.Stop()
+        End Try
+    End Sub
+
+    Sub Pick(box As ComboBox, item As String)
+        Run(Sub() box.Text = item)
+    End Sub
+
+    Sub Click(b As Button)
+        Run(Sub() b.PerformClick())
+    End Sub
+
+    ''' <summary>Field n of the line preview.</summary>
+    Function F(n As Integer) As String
+        Return Form.line.Text.Split(","c)(n)
+    End Function
+
+    ''' <summary>Saves through the Save button and the save dialog, and returns the file's text.</summary>
+    Function Save() As String
+        FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        Click(Form.Generate)
+        Dim text As String = File.ReadAllText(FileName)
+        File.Delete(FileName)
+        Return text
+    End Function
+
+    ''' <summary>Loads text through the Load button and the open dialog.</summary>
+    Sub Load(text As String)
+        FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllText(FileName, text)
+        Click(Form.ReadFile)
+        File.Delete(FileName)
+    End Sub
+
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f Is Form OrElse Not f.Visible Then Continue For
+            Select Case f.GetType().Name
+                Case "MessageBoxForm"
+                    Boxes.Add(CStr(f.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                    Dim buttons = f.Controls.OfType(Of Button)()
+                    Dim ok = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    If ok Is Nothing Then ok = buttons.First()
+                    ok.PerformClick()
+                Case "DialogForm"
+                    Dim dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                    Dim t As Type = GetType(FileDialog)
+                    CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = FileName
+                    CType(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                Case Else
+                    If OnForm IsNot Nothing Then OnForm(f)
+            End Select
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Answer.Dispose()
+        Form.Close()
+        Form.Dispose()
+    End Sub
+End Class
