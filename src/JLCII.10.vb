@@ -86,7 +86,7 @@ Partial Public Class JLCII
                     Case 1 'System mode
                         smode = Val(tempstr)
 
-                        smodeline = smode And JBTL
+                        smodeline = smode And JLCII.JBTL
                         If smodeline > &H7F Then
                             ImotCalVal = -1 * ((smodeline And &H7E) >> 1)
                         Else
@@ -119,7 +119,7 @@ Partial Public Class JLCII
                         End If
                         ' Pre-warn is allowed only for the listed CT values. For any other CT it
                         ' is forced off, whatever bit 5 says.
-                        If (Not (CT = 60 Or CT = 71 Or CT = 160 Or CT = 171 Or CT = 90 Or CT = 91)) Then
+                        If (Not (CT = 111 Or CT = 121 Or CT = 41 Or CT = 51)) Then
                             mAhpw = False
                             mAhPreWarnButton.BackColor = Color.Teal
                             Label26.Text = "CapMax"
@@ -320,14 +320,12 @@ Partial Public Class JLCII
                                 extRPMaffecting.Checked = False
                                 LSextrpm = 0
                             End If
-                            ' Values 5 and 6 match neither list, so LogStop keeps its previous
-                            ' state for them.
-                            If JBTL = 1 Or JBTL = 3 Or JBTL = 7 Then
+                            If (JBTL And 1) <> 0 Then
                                 LogStop.Checked = True
                             End If
                             ' With log stop off, external RPM is cleared and disabled, overriding
                             ' the bit-2 result above.
-                            If JBTL = 0 Or JBTL = 2 Or JBTL = 4 Then
+                            If (JBTL And 1) = 0 Then
                                 LogStop.Checked = False
                                 extRPMaffecting.Checked = False
                                 extRPMaffecting.Enabled = False
@@ -725,10 +723,10 @@ Partial Public Class JLCII
                         rpmSENSOR.Value = PPR
                     Case 29 'RPM pole number
                         rpmpolenumber = Val(tempstr)
-                        ' Above 128, bit 7 is removed. A value still above 31 then has 64 removed.
+                        ' From 128, bit 7 is removed. A value still above 31 then has 64 removed.
                         ' Example: 200 becomes 72 and then 8, with both checkboxes set. These
                         ' branches only set the checkboxes and never clear them.
-                        If rpmpolenumber > 128 Then
+                        If rpmpolenumber >= 128 Then
                             rpmMot.Checked = True
                             rpmBL.Checked = True
                             rpmpolenumber -= 128
@@ -1066,6 +1064,7 @@ Partial Public Class JLCII
                         Else
                             AH3ena = False
                         End If
+                        If AH3ena Then CCfilterComboBox.Text = "CCLL Filter 3" Else CCfilterComboBox.Text = "CCLL Filter 2"
                     Case 51 'C-output multiplier HoTT V3
                         CMV = Val(tempstr)
                     Case 52

@@ -23,7 +23,7 @@ Partial Public Class JLCII
     Dim blog As Boolean = False
     Dim justselecting As Boolean = False
     Dim SWver As String = "6.1.0.1 JLC7 preBeta Apr-16 2014"
-    Dim ImotCalVal As UShort = 0
+    Dim ImotCalVal As Integer = 0
     Dim IMC As Boolean = False
     Dim BID As Boolean = False
     Dim BIDever As Boolean = False

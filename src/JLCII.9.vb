@@ -594,7 +594,7 @@ Partial Public Class JLCII
         'lmode concatenation
         om5 = 0
         ' mpxs is built from lmode plus flag bits: 128 for IMC, 64 for BID, and &H20 for mAhpw on
-        ' CT 121 and 41. The additions assume lmode keeps those bits clear.
+        ' CT 111, 121, 41 and 51. The additions assume lmode keeps those bits clear.
         mpxs = lmode
 
         If IMC Then
@@ -605,7 +605,7 @@ Partial Public Class JLCII
             mpxs = mpxs + 64
         End If
 
-        If CT = 121 Or CT = 41 Then
+        If CT = 111 Or CT = 121 Or CT = 41 Or CT = 51 Then
             If mAhpw Then
                 If Not (mpxs And &H20) Then
                     mpxs = mpxs + &H20
