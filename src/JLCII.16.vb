@@ -203,11 +203,26 @@ Partial Public Class JLCII
     End Sub
 
     Private Sub ET1gt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ET1gt.CheckedChanged
-
+        If ET1gt.Checked Then
+            ET1lt.Checked = False
+            ext1c = False
+        Else
+            ET1lt.Checked = True
+        End If
+        showline()
     End Sub
 
     Private Sub ET1lt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ET1lt.CheckedChanged
-
+        If selb4() Then
+            Exit Sub
+        End If
+        If (ET1lt.Checked) Then
+            ET1gt.Checked = False
+            ext1c = True
+        Else
+            ET1gt.Checked = True
+        End If
+        showline()
     End Sub
 
     ''' <summary>
