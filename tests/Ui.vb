@@ -41,6 +41,12 @@ Friend Class Ui
         Run(Sub() b.PerformClick())
     End Sub
 
+    ''' <summary>Raises a mouse event on a control as the pointer would: "Click", "MouseHover" or "MouseUp".</summary>
+    Sub Mouse(c As Control, name As String)
+        Dim args As EventArgs = If(name = "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0), EventArgs.Empty)
+        Run(Sub() GetType(Control).GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {args}))
+    End Sub
+
     ''' <summary>Field n of the line preview.</summary>
     Function F(n As Integer) As String
         Return Form.line.Text.Split(","c)(n)
@@ -76,8 +82,12 @@ Friend Class Ui
                 Case "DialogForm"
                     Dim dialog As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
                     Dim t As Type = GetType(FileDialog)
-                    CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = FileName
-                    CType(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                    If FileName Is Nothing Then
+                        CType(t.GetField("cancelButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                    Else
+                        CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = FileName
+                        CType(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                    End If
                 Case Else
                     If OnForm IsNot Nothing Then OnForm(f)
             End Select
