@@ -49,6 +49,15 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Get
         End Property
 
+        ' The form's AutoScale moves and sizes its controls; the shapes follow like them.
+        Protected Overrides Sub ScaleControl(factor As System.Drawing.SizeF, specified As System.Windows.Forms.BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each s As RectangleShape In _shapes
+                s.Location = New System.Drawing.Point(CInt(s.Location.X * factor.Width), CInt(s.Location.Y * factor.Height))
+                s.Size = New System.Drawing.Size(CInt(s.Size.Width * factor.Width), CInt(s.Size.Height * factor.Height))
+            Next
+        End Sub
+
         Protected Overrides Sub OnParentChanged(e As System.EventArgs)
             MyBase.OnParentChanged(e)
             If _host IsNot Nothing Then RemoveHandler _host.Paint, AddressOf PaintShapes
