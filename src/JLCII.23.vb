@@ -65,7 +65,6 @@ Partial Public Class JLCII
         ' As in the self-reset of JLog2select_SelectedIndexChanged, "none selected" comes first, so
         ' the handler runs even when the entry is already selected.
         readCT = True
-        readselect1 = True
         JLog2select.SelectedIndex = 0
         JLog2select.SelectedIndex = i
         readCT = False

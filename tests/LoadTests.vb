@@ -19,7 +19,7 @@ Public Class LoadTests
                        ui.Form.Poles.Text = "10"
                        ui.Form.CapaLimit.Value = 30
                        ui.Form.Reset.Checked = True
-                       ui.Form.rpmSENSOR.Value = 2
+                       If ui.Form.rpmSENSOR.Visible Then ui.Form.rpmSENSOR.Value = 2
                    End Sub)
             first = ui.Save()
         End Using
@@ -27,6 +27,7 @@ Public Class LoadTests
             ui.Load(first)
             Assert.Equal(item, ui.Form.JLog2select.Text)
             Assert.Equal(-7D, ui.Form.ImotCal.Value)
+            Assert.Equal("142", ui.F(1))
             Assert.Equal(first, ui.Save())
         End Using
     End Sub
@@ -36,6 +37,7 @@ Public Class LoadTests
         Using ui As New Ui()
             ui.Pick(ui.Form.JLog2select, "   JLog2.6 Graupner/SJ BLC+T JETI-EX /pw")
             ui.Run(Sub() ui.Form.ImotCal.Value = 10)
+            Assert.Equal("20", ui.F(1))
             ui.Click(ui.Form.mAhPreWarnButton)
             Assert.Equal(&H20, CInt(ui.F(2)) And &H20)
             Dim line As String = ui.Save()

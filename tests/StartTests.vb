@@ -10,6 +10,9 @@ Public Class StartTests
             Assert.Contains("Hilfe-Funktionen", ui.Boxes(0))
             Assert.True(ui.Form.Visible)
             Assert.Equal("99", ui.F(47))
+            Dim help As String = ui.Form.helpbox.Text
+            ui.Mouse(ui.Form.Label11, "Click")
+            Assert.Equal(ui.Form.helpbox.Text, help)
         End Using
     End Sub
 
