@@ -6,7 +6,7 @@ Public Class ControlTests
     <Fact>
     Sub ExtTemp1LessThanReachesTheLine()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Pick(ui.Form.ExtTempSensors, "analog")
             ui.Run(Sub() ui.Form.ExtTemp1.Value = 60)
             Assert.Equal("60", ui.F(17))

@@ -1,8 +1,6 @@
 ''' <summary>One short test per job of ../shared/JOBS.md that has none elsewhere, then the rules they rest on.</summary>
 Public Class JobTests
 
-    Private Const Jeti As String = "JLog2.6 JIVE JETI-EX /pw"
-
     <Fact>
     Sub MotorPolesGoIntoField3()
         Using ui As New Ui()
@@ -24,7 +22,7 @@ Public Class JobTests
                        ui.Form.Maingear.Value = 50
                        ui.Form.Pinion.Value = 12
                    End Sub)
-            Assert.Equal({"0", "4", "17", "12", "50", "0"}, ui.Form.line.Text.Split(","c).Skip(4).Take(6).ToArray())
+            Assert.Equal({"0", "4", "17", "12", "50", "0"}, ui.F(4, 6))
             ui.Run(Sub()
                        ui.Form.HZR01.Value = 3
                        ui.Form.HZR001.Value = 5
@@ -37,7 +35,7 @@ Public Class JobTests
                        ui.Form.R01.Value = 2
                        ui.Form.R001.Value = 5
                    End Sub)
-            Assert.Equal({"2", "7", "25"}, ui.Form.line.Text.Split(","c).Skip(4).Take(3).ToArray())
+            Assert.Equal({"2", "7", "25"}, ui.F(4, 3))
         End Using
     End Sub
 
@@ -59,7 +57,7 @@ Public Class JobTests
                        ui.Form.Pinion.Value = 5
                    End Sub)
             Assert.Equal(20D, ui.Form.Pinion.Value)
-            Assert.Equal({"20", "255"}, ui.Form.line.Text.Split(","c).Skip(7).Take(2).ToArray())
+            Assert.Equal({"20", "255"}, ui.F(7, 2))
             ui.Click(ui.Form.RatioNumerical)
             ui.Run(Sub()
                        ui.Form.R01.Value = 5
@@ -102,10 +100,10 @@ Public Class JobTests
                        ui.Form.tempPAlimit.Value = 90
                        ui.Form.UbecDip.Checked = True
                    End Sub)
-            Assert.Equal({"25", "22", "5", "90", "1"}, ui.Form.line.Text.Split(","c).Skip(12).Take(5).ToArray())
+            Assert.Equal({"25", "22", "5", "90", "1"}, ui.F(12, 5))
             Assert.True(ui.Form.ClearAlarms.Visible)
             ui.Click(ui.Form.ClearAlarms)
-            Assert.Equal({"0", "0", "0", "0", "0"}, ui.Form.line.Text.Split(","c).Skip(12).Take(5).ToArray())
+            Assert.Equal({"0", "0", "0", "0", "0"}, ui.F(12, 5))
             Assert.Equal(0D, ui.Form.CapaLimit.Value)
             Assert.False(ui.Form.UbecDip.Checked)
             Assert.False(ui.Form.ClearAlarms.Visible)
@@ -141,7 +139,7 @@ Public Class JobTests
                        ui.Form.ExtTemp5.Value = 40
                        ui.Form.ET5lt.Checked = True
                    End Sub)
-            Assert.Equal({"70", "0", "40", "16"}, ui.Form.line.Text.Split(","c).Skip(19).Take(4).ToArray())
+            Assert.Equal({"70", "0", "40", "16"}, ui.F(19, 4))
             ui.Pick(ui.Form.ExtTempSensors, "none")
             Assert.Equal("0", ui.F(24))
         End Using
@@ -165,7 +163,7 @@ Public Class JobTests
                        ui.Form.MaxSpeed.Value = 25
                        ui.Form.MinSpeed.Value = 40
                    End Sub)
-            Assert.Equal({"40", "25"}, ui.Form.line.Text.Split(","c).Skip(48).Take(2).ToArray())
+            Assert.Equal({"40", "25"}, ui.F(48, 2))
             ui.Run(Sub() ui.Form.MinSpeed.Value = 250)
             Assert.Equal(40D, ui.Form.MinSpeed.Value)
         End Using

@@ -2,7 +2,7 @@
 Public Class LoadTests
 
     <Theory>
-    <InlineData("JLog2.6 JIVE JETI-EX /pw")>
+    <InlineData(Jeti)>
     <InlineData("  JLog2.6 KOSMIK/JIVE Pro HoTTv4")>
     <InlineData("   JLog2.6 Graupner/SJ BLC+T Futaba(S.BUS2)")>
     <InlineData(" JLog2.6 Castle Creations ICE/EDGE HiTec")>
@@ -53,7 +53,7 @@ Public Class LoadTests
     <Fact>
     Sub LogStopFollowsBitZero()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Run(Sub()
                        ui.Form.rpmSENSOR.Value = 2
                        ui.Form.extRPMaffecting.Checked = True
@@ -72,7 +72,7 @@ Public Class LoadTests
     <Fact>
     Sub BrushlessFlagsDoNotLeakIntoTheNextLoad()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Run(Sub() ui.Form.rpmSENSOR.Value = 2)
             Dim plain As String = ui.Save()
             ui.Run(Sub()

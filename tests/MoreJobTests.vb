@@ -1,8 +1,6 @@
 ''' <summary>Jobs 19, 20, 23 and 26 to 29, and the load's error paths.</summary>
 Public Class MoreJobTests
 
-    Private Const Jeti As String = "JLog2.6 JIVE JETI-EX /pw"
-
     <Fact>
     Sub AddOnBoardOnTheDataBus()
         Using ui As New Ui()
@@ -37,7 +35,7 @@ Public Class MoreJobTests
                         End Sub
             ui.Pick(ui.Form.DB2, "CVS16")
             Assert.Equal(1, opened)
-            Assert.Equal({"35", "42", "10", "25"}, ui.Form.line.Text.Split(","c).Skip(50).Take(4).ToArray())
+            Assert.Equal({"35", "42", "10", "25"}, ui.F(50, 4))
             ui.Click(ui.Form.DB2Button)
             Assert.Equal(2, opened)
         End Using

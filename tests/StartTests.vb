@@ -30,7 +30,7 @@ Public Class StartTests
     <Fact>
     Sub SaveWritesTheLine()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             Dim text As String = ui.Save()
             Assert.Equal(ui.Form.line.Text & Environment.NewLine, text)
         End Using

@@ -32,7 +32,7 @@ Public Class TypeTests
     <Fact>
     Sub FirstTypeUsesTheTxLineAsAlarmLine()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Run(Sub() ui.Form.CapaLimit.Value = 30)
             Assert.Equal("0", ui.F(23))
             ui.Pick(ui.Form.Tselect, "JLog1")
@@ -47,7 +47,7 @@ Public Class TypeTests
     <Fact>
     Sub BaudCorrectionOnlyAtTheJiveBaud()
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Run(Sub() ui.Form.BaudrateCorr.Value = -2)
             Assert.Equal(161, CInt(ui.F(10)))
             ui.Boxes.Clear()
@@ -70,7 +70,7 @@ Public Class TypeTests
             clean = ui.Form.line.Text
         End Using
         Using ui As New Ui()
-            ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE JETI-EX /pw")
+            ui.Pick(ui.Form.JLog2select, Jeti)
             ui.Pick(ui.Form.DB2, "HV²BEC")
             Assert.Equal("17", ui.F(26))
             ui.Pick(ui.Form.JLog2select, "JLog2.6 JIVE HoTTv4")

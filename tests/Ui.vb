@@ -4,6 +4,10 @@ Imports System.Linq
 Imports System.Reflection
 Imports WindowsApplication1
 
+Friend Module Variants
+    Public Const Jeti As String = "JLog2.6 JIVE JETI-EX /pw"
+End Module
+
 ''' <summary>
 ''' Starts the program's form as the README does and drives it as a user would. While an action
 ''' runs, a timer answers every box the form opens: a message box with OK (or Yes), a file dialog
@@ -50,6 +54,11 @@ Friend Class Ui
     ''' <summary>Field n of the line preview.</summary>
     Function F(n As Integer) As String
         Return Form.line.Text.Split(","c)(n)
+    End Function
+
+    ''' <summary>count fields of the line preview from field first on.</summary>
+    Function F(first As Integer, count As Integer) As String()
+        Return Form.line.Text.Split(","c).Skip(first).Take(count).ToArray()
     End Function
 
     ''' <summary>Saves through the Save button and the save dialog, and returns the file's text.</summary>
