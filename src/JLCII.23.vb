@@ -14,8 +14,9 @@ Partial Public Class JLCII
 
 
     ''' <summary>
-    ''' Sets jlogtype from the hardware type and its firmware list. JLog2 counts by version only
-    ''' while V2select is shown; with JLog2select shown, and for any other text, it is 0.
+    ''' Sets jlogtype from the hardware type and its firmware list. Tselect's item "JLog2" counts
+    ''' by version only while V2select is shown; with JLog2select shown, and for any other text,
+    ''' it is 0.
     ''' </summary>
     Private Sub JLTS()
         Dim T As Color
