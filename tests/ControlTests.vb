@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-
 ''' <summary>Jobs 11, 16 and 26: ExtTemp1's direction, the MPX addresses, the Info hint.</summary>
 Public Class ControlTests
 

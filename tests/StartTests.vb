@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Job 1 (start), job 2 (variant) and job 24 (save).</summary>
 Public Class StartTests
 
