@@ -507,7 +507,7 @@ Partial Public Class JLCII
 
 
                     Case 25 'Sub devices
-                        If CInt(Val(tempstr)) = 0 Then
+                        If CInt(Val(tempstr)) = 0 Or CInt(Val(tempstr)) = 16 Or CInt(Val(tempstr)) = 17 Then
                             If BID = True Then
                                 SubDevices.Text = "BID"
                             ElseIf ((CInt(Val(tempstr)) = 16) Or (CInt(Val(tempstr)) = 17)) Then

@@ -33,7 +33,7 @@ Partial Public Class JLCII
         BaudrateCorr.Visible = False
         Label96.Visible = False
         ' didread decides which branch runs below. In readconfig it becomes True only when the
-        ' file dialog is not cancelled.
+        ' file dialog is not cancelled and the file is read.
         readline()
         If didread = True Then
             showline()
@@ -128,7 +128,7 @@ Partial Public Class JLCII
                     DirectCast(OutputFile, IDisposable).Dispose()
                 End If
             End Try
-        Catch ex1 As AccessViolationException
+        Catch ex1 As Exception When TypeOf ex1 Is IOException Or TypeOf ex1 Is UnauthorizedAccessException
             MsgBox("Cannot write to " + filename)
         End Try
     End Sub
@@ -182,12 +182,13 @@ Partial Public Class JLCII
                         DirectCast(ReadFile, IDisposable).Dispose()
                     End If
                 End Try
-            Catch ex1 As AccessViolationException
+            Catch ex1 As Exception When TypeOf ex1 Is IOException Or TypeOf ex1 Is UnauthorizedAccessException
                 MsgBox("Cannot read from " + filename)
+                Exit Sub
             End Try
 
-            ' didread becomes True whenever a file was picked, even when the Catch above handled
-            ' the read. Only a cancelled dialog leaves it False.
+            ' didread becomes True when a file was picked and read. A cancelled dialog or a failed
+            ' read leaves it False.
             didread = True
         End If
     End Sub

@@ -417,7 +417,7 @@ Partial Public Class JLCII
                 ExtTempSensors.Text = "none"
             End If
         End If
-        If (CT = 111 Or CT = 112 Or CT = 114 _
+        If (CT = 111 Or CT = 112 Or CT = 113 Or CT = 114 _
         Or CT = 116 Or CT = 41 Or CT = 42 _
         Or CT = 43 Or CT = 44 Or CT = 46 _
         Or CT = 51 Or CT = 52 Or CT = 53 _

@@ -418,7 +418,7 @@ Partial Public Class JLCII
             COMtext.Text = "K2-4: Castle Creations ESC throttle out, K2-3: Rx throttle in"
         End If
 
-        If CT = 121 Or CT = 122 Or CT = 172 Or CT = 126 Then
+        If CT = 121 Or CT = 122 Or CT = 123 Or CT = 126 Then
             K41text.Text = "Castle Creations ESC throttle out"
             K42text.Text = "Rx throttle in"
         End If
@@ -835,9 +835,9 @@ Partial Public Class JLCII
                                 If CVSena And HVBECena Then
                                     ' With both add-ons on, value 15 depends on the sensors. It is
                                     ' RPMmot with no RPM sensor, extRPM with an RPM sensor, and
-                                    ' extTemp1 for any sensor other than "-" or Pitot.
-                                    If tempsensor = "-" Or tempsensor = "Pitot" Then
-                                        If rpmSENSOR.Text = "-" Then
+                                    ' extTemp1 for any sensor other than "none" or Pitot.
+                                    If tempsensor = "none" Or tempsensor = "Pitot" Then
+                                        If rpmSENSOR.Value = 0 Then
                                             JETIexTextBox.Text = "                    [equipment id A]" & vbLf & _
                                                                    "Base" & vbLf & _
                                                                    "---------" & vbLf & _

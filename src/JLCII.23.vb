@@ -292,7 +292,7 @@ Partial Public Class JLCII
         ' When pCT is 0, the diagram is picked from CT. Any other pCT value selects from the MEZON
         ' set, and CT is then ignored.
         If pCT = 0 Then
-            If CT < 40 Then
+            If CT >= 60 And CT < 90 Then
                 Label104.Text = "JLog2"
                 ' A CT value with no matching case leaves Url unchanged, so the browser keeps
                 ' showing whatever it loaded last. Several CT codes deliberately share one
@@ -312,8 +312,8 @@ Partial Public Class JLCII
                     Case 82 : WebBrowser3.Url = New System.Uri("http://logger-docs.example/wp-content/uploads/2013/01/JLog2+SBUS2+C200__JSend.jpg", System.UriKind.Absolute)
                 End Select
             Else
-                ' CT values from 40 upward are labelled JLog2.6 and take their diagrams from this
-                ' list.
+                ' CT values outside 60 to 89 are labelled JLog2.6 and take their diagrams from
+                ' this list.
                 Label104.Text = "JLog2.6"
                 Select Case CT
                     Case 51, 52, 56 : WebBrowser3.Url = New System.Uri("http://logger-docs.example/wp-content/uploads/JLog_autodownload26/wiring/26-G_E-2.jpg", System.UriKind.Absolute)

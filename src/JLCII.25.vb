@@ -241,15 +241,16 @@ Partial Public Class JLCII
         CVSprofile.Height = 550
         CVSprofile.ShowDialog()
         ' The dialog has no cancel path, so these four values are always read back once ShowDialog
-        ' returns. InvariantCulture makes "3.7" parse with a dot even under a German locale.
+        ' returns. Val reads "3.7" with a dot even under a German locale.
         ' Multiplying by ten can give 37.000000000000004, and CInt rounds that back to 37.
-        TMV = CInt(Double.Parse(ComboBox2.Text, Globalization.CultureInfo.InvariantCulture) * 10)
-        CMV = CInt(Double.Parse(ComboBox1.Text, Globalization.CultureInfo.InvariantCulture) * 10)
-        OOB = CInt(Double.Parse(ComboBox3.Text, Globalization.CultureInfo.InvariantCulture) * 10)
+        TMV = CInt(Val(ComboBox2.Text) * 10)
+        CMV = CInt(Val(ComboBox1.Text) * 10)
+        OOB = CInt(Val(ComboBox3.Text) * 10)
         ' ComboBox text can be typed freely. A value outside the list is stored as typed and only
-        ' clamped the next time the dialog opens. Text that is not a number makes the conversion
-        ' throw.
-        OOIRD = CInt(ComboBox4.Text)
+        ' clamped the next time the dialog opens. Empty text or text that is not a number reads
+        ' as 0.
+        OOIRD = CInt(Val(ComboBox4.Text))
+        CVSprofile.Dispose()
         showline()
     End Sub
     Private Sub DB2Button_Click(sender As Object, e As EventArgs) Handles DB2Button.Click

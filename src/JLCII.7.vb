@@ -733,9 +733,11 @@ Partial Class JLCII
             If w19k2csaved = True And w19k2yellow = True Then
                 warning19k2.BackColor = Color.Yellow
                 warning19k2.Visible = True
+                w19k2csaved = False
             ElseIf w19k2csaved = True And w19k2yellow = False Then
                 warning19k2.BackColor = Color.LightGray
                 warning19k2.Visible = False
+                w19k2csaved = False
             End If
 
             '----------------------------------------------------------------------------------------------------------------'

@@ -36,8 +36,14 @@ Public Class MoreJobTests
             ui.Pick(ui.Form.DB2, "CVS16")
             Assert.Equal(1, opened)
             Assert.Equal({"35", "42", "10", "25"}, ui.F(50, 4))
+            ui.OnForm = Sub(f)
+                            opened += 1
+                            f.Controls.OfType(Of ComboBox)().OrderBy(Function(b) b.Top).Last().Text = ""
+                            f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Done").PerformClick()
+                        End Sub
             ui.Click(ui.Form.DB2Button)
             Assert.Equal(2, opened)
+            Assert.Equal("0", ui.F(53))
         End Using
     End Sub
 
@@ -121,6 +127,13 @@ Public Class MoreJobTests
             Assert.Equal(line, ui.Form.line.Text)
             Assert.True(ui.Form.JLog2select.Visible)
             Assert.False(ui.Form.Tselect.Visible)
+            ui.FileName = IO.Path.GetTempFileName()
+            Using locked As New IO.FileStream(ui.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                ui.Click(ui.Form.ReadFile)
+            End Using
+            IO.File.Delete(ui.FileName)
+            Assert.Contains("Cannot read from " & ui.FileName, ui.Boxes)
+            Assert.Equal(line, ui.Form.line.Text)
         End Using
     End Sub
 

@@ -31,6 +31,12 @@ Public Class StartTests
             ui.Pick(ui.Form.JLog2select, Jeti)
             Dim text As String = ui.Save()
             Assert.Equal(ui.Form.line.Text & Environment.NewLine, text)
+            ui.FileName = IO.Path.GetTempFileName()
+            Using locked As New IO.FileStream(ui.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                ui.Click(ui.Form.Generate)
+            End Using
+            IO.File.Delete(ui.FileName)
+            Assert.Contains("Cannot write to " & ui.FileName, ui.Boxes)
         End Using
     End Sub
 End Class

@@ -19,6 +19,7 @@ Friend Class Ui
     Public FileName As String
     Public OnForm As Action(Of Form)
     Private WithEvents Answer As New Timer With {.Interval = 30}
+    Private Pressed As Boolean
 
     Sub New()
         Form = New JLCII()
@@ -26,6 +27,7 @@ Friend Class Ui
     End Sub
 
     Sub Run(action As Action)
+        Pressed = False
         Answer.Start()
         Try
             action()
@@ -83,7 +85,7 @@ Friend Class Ui
                 Case "MessageBoxForm"
                     Boxes.Add(CStr(f.GetType().GetProperty("UIAMessage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                     Dim buttons = f.Controls.OfType(Of Button)()
-                    Dim ok = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    Dim ok = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text = "OK")
                     If ok Is Nothing Then ok = buttons.First()
                     ok.PerformClick()
                 Case "DialogForm"
@@ -91,9 +93,11 @@ Friend Class Ui
                     Dim t As Type = GetType(FileDialog)
                     If FileName Is Nothing Then
                         CType(t.GetField("cancelButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
-                    Else
+                    ElseIf Not Pressed Then
                         CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = FileName
-                        CType(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+                        ' Pressed once, after this tick returns, so a box it opens (overwrite?) is answered by the next tick.
+                        Pressed = True
+                        f.BeginInvoke(New MethodInvoker(AddressOf CType(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick))
                     End If
                 Case Else
                     If OnForm IsNot Nothing Then OnForm(f)
