@@ -241,8 +241,8 @@ Partial Public Class JLCII
         CVSprofile.Height = 550
         CVSprofile.ShowDialog()
         ' The dialog has no cancel path, so these four values are always read back once ShowDialog
-        ' returns. Val reads "3.7" with a dot even under a German locale.
-        ' Multiplying by ten can give 37.000000000000004, and CInt rounds that back to 37.
+        ' returns. Val reads "3.7" with a dot even under a German locale. Multiplying by ten can
+        ' give 37.000000000000004, and CInt rounds that back to 37.
         TMV = CInt(Val(ComboBox2.Text) * 10)
         CMV = CInt(Val(ComboBox1.Text) * 10)
         OOB = CInt(Val(ComboBox3.Text) * 10)

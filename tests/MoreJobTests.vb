@@ -127,11 +127,7 @@ Public Class MoreJobTests
             Assert.Equal(line, ui.Form.line.Text)
             Assert.True(ui.Form.JLog2select.Visible)
             Assert.False(ui.Form.Tselect.Visible)
-            ui.FileName = IO.Path.GetTempFileName()
-            Using locked As New IO.FileStream(ui.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
-                ui.Click(ui.Form.ReadFile)
-            End Using
-            IO.File.Delete(ui.FileName)
+            ui.ClickLocked(ui.Form.ReadFile)
             Assert.Contains("Cannot read from " & ui.FileName, ui.Boxes)
             Assert.Equal(line, ui.Form.line.Text)
         End Using

@@ -31,11 +31,7 @@ Public Class StartTests
             ui.Pick(ui.Form.JLog2select, Jeti)
             Dim text As String = ui.Save()
             Assert.Equal(ui.Form.line.Text & Environment.NewLine, text)
-            ui.FileName = IO.Path.GetTempFileName()
-            Using locked As New IO.FileStream(ui.FileName, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
-                ui.Click(ui.Form.Generate)
-            End Using
-            IO.File.Delete(ui.FileName)
+            ui.ClickLocked(ui.Form.Generate)
             Assert.Contains("Cannot write to " & ui.FileName, ui.Boxes)
         End Using
     End Sub

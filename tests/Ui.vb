@@ -78,6 +78,15 @@ Friend Class Ui
         File.Delete(FileName)
     End Sub
 
+    ''' <summary>Clicks b and gives the file dialog a file that another stream holds locked.</summary>
+    Sub ClickLocked(b As Button)
+        FileName = Path.GetTempFileName()
+        Using locked As New FileStream(FileName, FileMode.Open, FileAccess.Read, FileShare.None)
+            Click(b)
+        End Using
+        File.Delete(FileName)
+    End Sub
+
     Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles Answer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f Is Form OrElse Not f.Visible Then Continue For
