@@ -19,8 +19,6 @@ Partial Public Class JLCII
     ''' it is 0.
     ''' </summary>
     Private Sub JLTS()
-        Dim T As Color
-
         jlogtype = 0
         If Tselect.Text = "JLog1" Then
             Select Case V1select.SelectedIndex

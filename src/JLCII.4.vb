@@ -1,6 +1,3 @@
-Imports WindowsApplication1.Spektrum
-Imports WindowsApplication1.Futaba
-Imports WindowsApplication1.BLHeliConfigurator
 Partial Public Class JLCII
     Inherits System.Windows.Forms.Form
 

@@ -15,7 +15,6 @@ Partial Public Class JLCII
         Dim VC1, FR As Integer
         Dim VC2 As Decimal
         Dim JetiConf, Tstr As String
-        Dim colorval As Color
 
         If CT = 111 Or CT = 121 Or CT = 41 Or CT = 51 Then
             mAhPreWarnButton.Visible = True
