@@ -86,7 +86,7 @@ Partial Public Class JLCII
                     Case 1 'System mode
                         smode = Val(tempstr)
 
-                        smodeline = smode And JLCII.JBTL
+                        smodeline = smode And 254
                         If smodeline > &H7F Then
                             ImotCalVal = -1 * ((smodeline And &H7E) >> 1)
                         Else
@@ -398,13 +398,13 @@ Partial Public Class JLCII
                         ExtTemp1is = ExtTemp1.Value + 225
                         ExtTemp1is_mult_of_85 = ExtTemp1is / 100
 
-                        If ExtTemp1is_mult_of_85 * MD322 > ExtTemp1.Value + 225 Then
+                        If ExtTemp1is_mult_of_85 * 100 > ExtTemp1.Value + 225 Then
                             ExtTemp1is_mult_of_85 -= 1
                         End If
 
-                        ExtTemp1is_remain = ExtTemp1.Value + 225 - (ExtTemp1is_mult_of_85 * MD322)
+                        ExtTemp1is_remain = ExtTemp1.Value + 225 - (ExtTemp1is_mult_of_85 * 100)
 
-                        If ExtTemp1is_mult_of_85 * MD322 + ExtTemp1is_remain > ExtTemp1.Value + 225 Then
+                        If ExtTemp1is_mult_of_85 * 100 + ExtTemp1is_remain > ExtTemp1.Value + 225 Then
                             ExtTemp1is_remain -= 1
                         End If
 

@@ -411,18 +411,18 @@ Partial Public Class JLCII
         End If
         ' Threshold in hundredths of a volt above 2.25 V per cell. Example: 3.50 V gives 3 * 100 +
         ' 50 - 225 = 125. The lowest allowed setting, 2.25 V, gives 0.
-        mvval = ((v0 * MD322) + v00) - (MD322 * 2 + MD322 \ 4) ' Ladeendspannung 2.25 V/cell
+        mvval = ((v0 * 100) + v00) - (100 * 2 + 100 \ 4) ' Ladeendspannung 2.25 V/cell
         ' "/" divides as floating point, and assigning the result to an Integer rounds to nearest.
         ' So 175 / 100 = 1.75 lands on 2 here.
-        mvvalrounddiv = mvval / MD322 ' Zahl durch 100 ohne alles
+        mvvalrounddiv = mvval / 100 ' Zahl durch 100 ohne alles
         ' Pulls a rounded-up quotient back down so mvvalrounddiv is the floor: 175 gives 1, not 2.
-        If mvvalrounddiv * MD322 > mvval Then mvvalrounddiv = mvvalrounddiv - 1
+        If mvvalrounddiv * 100 > mvval Then mvvalrounddiv = mvvalrounddiv - 1
         ' Remainder in hundredths: 175 gives 175 - 100 = 75.
-        mvvalrounddiv00 = mvval - (mvvalrounddiv * MD322)
-        mvvalrounds = mvvalrounddiv * MD322 + mvvalrounddiv00
+        mvvalrounddiv00 = mvval - (mvvalrounddiv * 100)
+        mvvalrounds = mvvalrounddiv * 100 + mvvalrounddiv00
         If mvvalrounds > mvval Then mvvalrounddiv00 = mvvalrounddiv00 - 5 ' JLog spannt gerne über, deshalb bisschen tiefer setzen
         ' Quotient and remainder are put back together: 1 * 100 + 75 = 175.
-        cellFile = mvvalrounddiv * MD322 + mvvalrounddiv00
+        cellFile = mvvalrounddiv * 100 + mvvalrounddiv00
         extt1 = cellFile ' ext. temp1 = Triggerspannung für Alarmanzeige, bei x.25 V/Zelle
         showline() ' Zeige Kommandozeile
         Handle_ClearAlarms()
@@ -451,13 +451,13 @@ Partial Public Class JLCII
             Voltage0.Value = v0
             Voltage00.Value = v00
         End If
-        mvval = ((v0 * MD322) + v00) - (MD322 * 2 + MD322 \ 4) ' Ladeendspannung 2.25 V/cell
-        mvvalrounddiv = mvval / MD322 ' Zahl durch 100 ohne alles
-        If mvvalrounddiv * MD322 > mvval Then mvvalrounddiv = mvvalrounddiv - 1
-        mvvalrounddiv00 = mvval - (mvvalrounddiv * MD322)
-        mvvalrounds = mvvalrounddiv * MD322 + mvvalrounddiv00
+        mvval = ((v0 * 100) + v00) - (100 * 2 + 100 \ 4) ' Ladeendspannung 2.25 V/cell
+        mvvalrounddiv = mvval / 100 ' Zahl durch 100 ohne alles
+        If mvvalrounddiv * 100 > mvval Then mvvalrounddiv = mvvalrounddiv - 1
+        mvvalrounddiv00 = mvval - (mvvalrounddiv * 100)
+        mvvalrounds = mvvalrounddiv * 100 + mvvalrounddiv00
         If mvvalrounds > mvval Then mvvalrounddiv00 = mvvalrounddiv00 - 5 ' JLog spannt gerne über, deshalb bisschen tiefer setzen
-        cellFile = mvvalrounddiv * MD322 + mvvalrounddiv00
+        cellFile = mvvalrounddiv * 100 + mvvalrounddiv00
         extt1 = cellFile
         showline() ' Zeige Kommandozeile
         Handle_ClearAlarms()

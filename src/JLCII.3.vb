@@ -267,7 +267,7 @@ Partial Public Class JLCII
         Me.Label21.Size = New System.Drawing.Size(39, 7)
         Me.Label21.TabIndex = 243
         Me.Label21.Text = "L1:Sigtype"
-        Me.jlogselector.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.jlogselector.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.jlogselector.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.jlogselector.FormattingEnabled = True
         Me.jlogselector.Items.AddRange(New Object() {"-none selected-", "JLog2 4.0.0 JIVE *base*", "JLog2.5 JIVE *base*", "JLog2.5 KOSMIK *base*", "JLog2.5 Graupner/SJ BLC+T *base*", "JLog2 4.0.0 JIVE JETI-EX /pw", "JLog2.5 JIVE JETI-EX /pw", "JLog2.5 KOSMIK JETI-EX /pw", "JLog2.5 Graupner/SJ BLC+T JETI-EX /pw", "JLog2 4.0.0 JIVE HoTTv4", "JLog2.5 JIVE HoTTv4", "JLog2.5 KOSMIK HoTTv4", "JLog2.5 Graupner/SJ BLC+T HoTTv4", "JLog2 4.0.0 JIVE Futaba(S.BUS2)", "JLog2.5 JIVE Futaba(S.BUS2)", "JLog2.5 KOSMIK Futaba(S.BUS2)", "JLog2.5 Graupner/SJ BLC+T Futaba(S.BUS2)", "JLog2 4.0.0 JIVE HiTec", "JLog2.5 JIVE HiTec", "JLog2.5 KOSMIK HiTec", "JLog2.5 Graupner/SJ BLC+T HiTec", "JLog2 4.0.0 JIVE SPEKTRUM", "JLog2.5 JIVE SPEKTRUM", "JLog2.5 KOSMIK SPEKTRUM", "JLog2.5 Graupner/SJ BLC+T SPEKTRUM", "JLog2 4.0.0 JIVE JR,MPX,JETIv1,Unidisplay", "JLog2.5 JIVE JR,MPX,JETIv1,Unidisplay", "JLog2.5 KOSMIK JR,MPX,JETIv1,Unidisplay", "JLog2.5 Graupner/SJ BLC+T JR,MPX,JETIv1,Unidisplay", "JLog2 4.0.0 Castle Creations JETI-EX /pw", "JLog2 4.0.0 Castle Creations HoTTv4", "JLog2 4.0.0 Castle Creations Futaba(S.BUS2)", "JLog2 4.0.0 Castle Creations HiTec", "JLog2 4.0.0 Castle Creations SPEKTRUM", "JLog2 4.0.0 Castle Creations JR,MPX,JETIv1,Unidisplay", "JLog2 4.0.0 C200 current sensor HoTTv4", "JLog2 4.0.0 C200 current sensor Futaba(S.BUS2)"})
@@ -463,10 +463,10 @@ Partial Public Class JLCII
         Me.Label94.Text = "Pole# selected"
         Me.Label95.Location = New System.Drawing.Point(0, 0)
         Me.Label95.Name = "Label95"
-        Me.Label95.Size = New System.Drawing.Size(MD322, 23)
+        Me.Label95.Size = New System.Drawing.Size(100, 23)
         Me.Label95.TabIndex = 363
         Me.BaudrateCorr.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.BaudrateCorr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.BaudrateCorr.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.BaudrateCorr.Location = New System.Drawing.Point(98, 116)
         Me.BaudrateCorr.Maximum = New Decimal(New Integer() {7, 0, 0, 0})
         Me.BaudrateCorr.Minimum = New Decimal(New Integer() {7, 0, 0, -2147483648})
@@ -477,13 +477,13 @@ Partial Public Class JLCII
         Me.BaudrateCorr.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.Label96.AutoSize = True
         Me.Label96.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label96.ForeColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label96.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.Label96.Location = New System.Drawing.Point(22, 135)
         Me.Label96.Name = "Label96"
         Me.Label96.Size = New System.Drawing.Size(87, 12)
         Me.Label96.TabIndex = 277
         Me.Label96.Text = "Baudrate Correction"
-        Me.Tselect.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.Tselect.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.Tselect.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.Tselect.FormattingEnabled = True
         Me.Tselect.Items.AddRange(New Object() {"JLog1", "JLog2", "[CMT]", "[DEV]"})
@@ -492,7 +492,7 @@ Partial Public Class JLCII
         Me.Tselect.Name = "Tselect"
         Me.Tselect.Size = New System.Drawing.Size(61, 21)
         Me.Tselect.TabIndex = 278
-        Me.V1select.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.V1select.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.V1select.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.V1select.FormattingEnabled = True
         Me.V1select.Items.AddRange(New Object() {"2.4 ... 2.6[n]", "2.7[1], 2.8", "2.81, 2.82"})
@@ -501,7 +501,7 @@ Partial Public Class JLCII
         Me.V1select.Name = "V1select"
         Me.V1select.Size = New System.Drawing.Size(81, 21)
         Me.V1select.TabIndex = 279
-        Me.V2select.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.V2select.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.V2select.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.V2select.FormattingEnabled = True
         Me.V2select.Items.AddRange(New Object() {"3.1", "3.2, 3.2.1", "3.2.2"})
@@ -510,7 +510,7 @@ Partial Public Class JLCII
         Me.V2select.Name = "V2select"
         Me.V2select.Size = New System.Drawing.Size(81, 21)
         Me.V2select.TabIndex = 280
-        Me.JLog2select.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.JLog2select.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.JLog2select.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.JLog2select.FormattingEnabled = True
         Me.JLog2select.Items.AddRange(New Object() {"none selected", "--------------------", "JLog2.6 JIVE JETI-EX /pw", " JLog2.6 Castle Creations ICE/EDGE JETI-EX /pw", "  JLog2.6 KOSMIK/JIVE Pro JETI-EX /pw", "   JLog2.6 Graupner/SJ BLC+T JETI-EX /pw", "    JLog2.6 MEZON JETI-EX /pw", "JLog2.6 JIVE HoTTv4", " JLog2.6 Castle Creations ICE/EDGE HoTTv4", "  JLog2.6 KOSMIK/JIVE Pro HoTTv4", "   JLog2.6 Graupner/SJ BLC+T HoTTv4", "    JLog2.6 MEZON HoTTv4", "JLog2.6 JIVE Futaba(S.BUS2)", " JLog2.6 Castle Creations ICE/EDGE Futaba(S.BUS2)", "  JLog2.6 KOSMIK/JIVE Pro Futaba(S.BUS2)", "   JLog2.6 Graupner/SJ BLC+T Futaba(S.BUS2)", "    JLog2.6 MEZON Futaba(S.BUS2)", "JLog2.6 JIVE HiTec", " JLog2.6 Castle Creations ICE/EDGE HiTec", "  JLog2.6 KOSMIK/JIVE Pro HiTec", "   JLog2.6 Graupner/SJ BLC+T HiTec", "    JLog2.6 MEZON HiTec", "JLog2.6 JIVE SPEKTRUM,JETIv1,Unidisplay", " JLog2.6 Castle Creations ICE/EDGE SPEKTRUM", "  JLog2.6 KOSMIK/JIVE Pro SPEKTRUM,JETIv1,Unidisplay", "   JLog2.6 Graupner/SJ BLC+T SPEKTRUM,JETIv1,Unidisplay", "    JLog2.6 MEZON SPEKTRUM,JETIv1,Unidisplay", "JLog2.6 JIVE JR,MPX,Unidisplay", " JLog2.6 Castle Creations ICE/EDGE JR,MPX,Unidisplay", "  JLog2.6 KOSMIK/JIVE Pro JR,MPX,Unidisplay", "   JLog2.6 Graupner/SJ BLC+T JR,MPX,Unidisplay", "    JLog2.6 MEZON JR,MPX,Unidisplay", "JLog2.6 JIVE FrSky S.Port", " JLog2.6 Castle Creations ICE/EDGE FrSky S.Port", "  JLog2.6 KOSMIK/JIVE Pro FrSky S.Port", "   JLog2.6 Graupner/SJ BLC+T FrSky S.Port", "    JLog2.6 MEZON FrSky S.Port"})
@@ -528,7 +528,7 @@ Partial Public Class JLCII
         Me.Sdescriptor.Size = New System.Drawing.Size(308, 33)
         Me.Sdescriptor.TabIndex = 283
         Me.Sdescriptor.TabStop = False
-        Me.JLog20select.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.JLog20select.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.JLog20select.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.JLog20select.FormattingEnabled = True
         Me.JLog20select.Items.AddRange(New Object() {"      ----", "V (V4T0)"})
@@ -537,7 +537,7 @@ Partial Public Class JLCII
         Me.JLog20select.Name = "JLog20select"
         Me.JLog20select.Size = New System.Drawing.Size(149, 21)
         Me.JLog20select.TabIndex = 284
-        Me.V20select.BackColor = System.Drawing.Color.FromArgb(CType(CType(SDmeas, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.V20select.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
         Me.V20select.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.V20select.FormattingEnabled = True
         Me.V20select.Items.AddRange(New Object() {"3.2.2"})
@@ -577,7 +577,7 @@ Partial Public Class JLCII
         Me.PictureBox13.TabIndex = 288
         Me.PictureBox13.TabStop = False
         Me.PictureBox14.Image = CType(resources.GetObject("PictureBox14.Image"), System.Drawing.Image)
-        Me.PictureBox14.Location = New System.Drawing.Point(193, JBTL)
+        Me.PictureBox14.Location = New System.Drawing.Point(193, 254)
         Me.PictureBox14.Name = "PictureBox14"
         Me.PictureBox14.Size = New System.Drawing.Size(562, 169)
         Me.PictureBox14.TabIndex = 289

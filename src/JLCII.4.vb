@@ -379,7 +379,7 @@ Partial Public Class JLCII
         'PictureBox22
         '
         Me.PictureBox22.Image = CType(resources.GetObject("PictureBox22.Image"), System.Drawing.Image)
-        Me.PictureBox22.Location = New System.Drawing.Point(86, JBTL)
+        Me.PictureBox22.Location = New System.Drawing.Point(86, 254)
         Me.PictureBox22.Name = "PictureBox22"
         Me.PictureBox22.Size = New System.Drawing.Size(669, 169)
         Me.PictureBox22.TabIndex = 340
@@ -476,7 +476,7 @@ Partial Public Class JLCII
         '
         Me.MinSpeed.BackColor = System.Drawing.SystemColors.ControlLightLight
         Me.MinSpeed.Location = New System.Drawing.Point(594, 228)
-        Me.MinSpeed.Maximum = New Decimal(New Integer() {SDmeas, 0, 0, 0})
+        Me.MinSpeed.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
         Me.MinSpeed.Name = "MinSpeed"
         Me.MinSpeed.ReadOnly = True
         Me.MinSpeed.Size = New System.Drawing.Size(44, 20)
@@ -704,7 +704,7 @@ Partial Public Class JLCII
         '
         Me.Expert2.BackColor = System.Drawing.SystemColors.Control
         Me.Expert2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Expert2.ForeColor = System.Drawing.Color.FromArgb(CType(SDmeas, Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Expert2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.Expert2.Location = New System.Drawing.Point(21, 109)
         Me.Expert2.Name = "Expert2"
         Me.Expert2.Size = New System.Drawing.Size(131, 41)
@@ -867,7 +867,7 @@ Partial Public Class JLCII
         '
         Me.KportLabel.AutoSize = True
         Me.KportLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.KportLabel.Location = New System.Drawing.Point(871, SDmeas)
+        Me.KportLabel.Location = New System.Drawing.Point(871, 255)
         Me.KportLabel.Name = "KportLabel"
         Me.KportLabel.Size = New System.Drawing.Size(61, 12)
         Me.KportLabel.TabIndex = 402

@@ -337,7 +337,7 @@ Partial Public Class JLCII
         Me.MaximizeBox = False
         Me.Name = "JLCII"
         Me.Text = "JLC VI"
-        Me.TransparencyKey = System.Drawing.Color.FromArgb(SDmeas, CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.TransparencyKey = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer))
         CType(Me.Maingear, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Pinion, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Panel1.ResumeLayout(False)

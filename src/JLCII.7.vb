@@ -745,9 +745,8 @@ Partial Class JLCII
             ExtTempSensors_reduced.Enabled = True
 
             ' ExtTemp1 and its voltage and limit fields are enabled for analog sensors or for the
-            ' listed CT values, including MD322V. This block only enables them, it never disables
-            ' them.
-            If ExtTempSensors.Text = "analog" Or CT = 1 Or CT = 23 Or CT = 16 Or CT = 6 Or CT = 8 Or CT = 180 Or CT = MD322V Or CT = 210 Or CT = 211 Or CT = 212 Or CT = 214 Then
+            ' listed CT values. This block only enables them, it never disables them.
+            If ExtTempSensors.Text = "analog" Or CT = 1 Or CT = 23 Or CT = 16 Or CT = 6 Or CT = 8 Or CT = 180 Or CT = 101 Or CT = 210 Or CT = 211 Or CT = 212 Or CT = 214 Then
                 ExtTemp1.Enabled = True
                 Voltage0.Enabled = True
                 Voltage00.Enabled = True

@@ -56,43 +56,6 @@ Partial Public Class JLCII
     Friend WithEvents Label120 As System.Windows.Forms.Label
     Friend WithEvents Label121 As System.Windows.Forms.Label
 
-#Region "   Constants   "
-
-    ''' <summary>
-    ''' Every constant in this region has a distinct value, and all lie within 0 to 255, the range
-    ''' of a single Byte.
-    ''' </summary>
-    Private Const M322 As Integer = 0
-    Private Const M322V As Integer = 1
-    Private Const M322BID As Integer = 2
-    Private Const M322B As Integer = 3
-    Private Const M322BV As Integer = 4
-    Private Const M322A As Integer = 5
-
-    ''' <summary>
-    ''' M322AP2 is 7 but is declared before M322AV, which is 6, so these values do not follow
-    ''' declaration order. Give any new constant a value unused by the others rather than the next
-    ''' number in line.
-    ''' </summary>
-    Private Const M322AP2 As Integer = 7
-    Private Const M322AV As Integer = 6
-    Private Const M322AVP1 As Integer = 8
-
-    ''' <summary>
-    ''' Values from 100 upward sit apart from the 0 to 8 group above, so either group can gain
-    ''' entries without colliding with the other.
-    ''' </summary>
-    Private Const MD322 As Integer = 100
-    Private Const MD322V As Integer = 101
-
-    ''' <summary>
-    ''' 255 is the largest value a Byte can hold, so no value in that range can sit above SDmeas.
-    ''' </summary>
-    Private Const JBTL As Integer = 254
-    Private Const SDmeas As Integer = 255
-
-#End Region
-
 #Region "   Variables   "
 
     Private tpinion As Integer
