@@ -63,10 +63,10 @@ Partial Public Class JLCII
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this runs on a BackColorChanged event of ClearAlarms. It resets no fields
-    ''' itself, only AlarmLines below.
+    ''' Runs when the back colour of ClearAlarms changes. It resets no fields itself, only
+    ''' AlarmLines below.
     ''' </summary>
-    Private Sub ClearAlarms_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearAlarms.BackColorChanged
+    Private Sub ClearAlarms_BackColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearAlarms.BackColorChanged
         If selb4() Then Exit Sub
         ' This is the reverse of the click guard: it proceeds only when no limit is set, and it
         ' also tests extt1. For example, with capalim = 0, voltagelimit0 = 0, TPAlimit = 0,

@@ -269,7 +269,7 @@ Partial Public Class JLCII
         End If
     End Sub
 
-    Private Sub gearbutton_CheckStateChanged(sender As Object, e As EventArgs) Handles gearbutton.CheckedChanged
+    Private Sub gearbutton_CheckedChanged(sender As Object, e As EventArgs) Handles gearbutton.CheckedChanged
         If selb4() Then
             Exit Sub
         End If
@@ -307,7 +307,7 @@ Partial Public Class JLCII
 
     End Sub
 
-    Private Sub ratiobutton_CheckStateChanged(sender As Object, e As EventArgs) Handles ratiobutton.CheckedChanged
+    Private Sub ratiobutton_CheckedChanged(sender As Object, e As EventArgs) Handles ratiobutton.CheckedChanged
         If selb4() Then
             Exit Sub
         End If
@@ -342,7 +342,7 @@ Partial Public Class JLCII
     End Sub
 
 
-    Private Sub LogStop_CheckStateChanged(sender As Object, e As EventArgs) Handles LogStop.CheckedChanged
+    Private Sub LogStop_CheckedChanged(sender As Object, e As EventArgs) Handles LogStop.CheckedChanged
         If selb4() Then
             Exit Sub
         End If
@@ -365,7 +365,7 @@ Partial Public Class JLCII
         showline()
     End Sub
 
-    Private Sub Reset_CheckStateChanged(sender As Object, e As EventArgs) Handles Reset.CheckedChanged
+    Private Sub Reset_CheckedChanged(sender As Object, e As EventArgs) Handles Reset.CheckedChanged
         If selb4() Then
             Exit Sub
         End If

@@ -11,14 +11,12 @@ Partial Public Class JLCII
     End Sub
 
     'Servooutputs
-    Private Sub K41text_Mousehover(ByVal sender As Object, ByVal e As System.EventArgs) Handles K43text.MouseHover
-        ' The Handles clause, not the method name, decides which control this serves. It runs for
-        ' K43text, so the message names K43.
+    Private Sub K43text_Mousehover(ByVal sender As Object, ByVal e As System.EventArgs) Handles K43text.MouseHover
         If language = "DE" Then helpbox.Text = "Zeigt die Nutzung des Anschlusses K43 an."
         If language = "EN" Then helpbox.Text = "Displays the use of pin K43."
     End Sub
 
-    Private Sub K41text_Mouseup(ByVal sender As Object, ByVal e As System.EventArgs) Handles K43text.MouseUp
+    Private Sub K43text_Mouseup(ByVal sender As Object, ByVal e As System.EventArgs) Handles K43text.MouseUp
         ' This is the same text as the hover handler above. MouseHover is raised once while the
         ' pointer stays over the control, so this MouseUp lets a click bring the text back after
         ' another control has replaced it.
@@ -27,8 +25,6 @@ Partial Public Class JLCII
     End Sub
 
     Private Sub K42text_Mousehover(ByVal sender As Object, ByVal e As System.EventArgs) Handles K42text.MouseHover
-        ' The K42 handlers are wired to K42text, matching their names, unlike the K41 and K43
-        ' pairs.
         If language = "DE" Then helpbox.Text = "Zeigt die Nutzung des Anschlusses K42 an."
         If language = "EN" Then helpbox.Text = "Displays the use of pin K42."
     End Sub
@@ -38,14 +34,12 @@ Partial Public Class JLCII
         If language = "EN" Then helpbox.Text = "Displays the use of pin K42."
     End Sub
 
-    Private Sub K43text_Mousehover(ByVal sender As Object, ByVal e As System.EventArgs) Handles K41text.MouseHover
-        ' This runs for K41text (see the Handles clause), so the message names K41, although the
-        ' method is called K43text_Mousehover.
+    Private Sub K41text_Mousehover(ByVal sender As Object, ByVal e As System.EventArgs) Handles K41text.MouseHover
         If language = "DE" Then helpbox.Text = "Zeigt die Nutzung des Anschlusses K41 an."
         If language = "EN" Then helpbox.Text = "Displays the use of pin K41."
     End Sub
 
-    Private Sub K43text_Mouseup(ByVal sender As Object, ByVal e As System.EventArgs) Handles K41text.MouseUp
+    Private Sub K41text_Mouseup(ByVal sender As Object, ByVal e As System.EventArgs) Handles K41text.MouseUp
         ' This is paired with the hover handler above: it runs on MouseUp of K41text and shows the
         ' K41 text.
         If language = "DE" Then helpbox.Text = "Zeigt die Nutzung des Anschlusses K41 an."
