@@ -125,7 +125,7 @@ Partial Public Class JLCII
                 OutputFile.Close()
             Finally
                 If OutputFile IsNot Nothing Then
-                    DirectCast(OutputFile, IDisposable).Dispose()
+                    OutputFile.Dispose()
                 End If
             End Try
         Catch ex1 As Exception When TypeOf ex1 Is IOException Or TypeOf ex1 Is UnauthorizedAccessException
@@ -179,7 +179,7 @@ Partial Public Class JLCII
                     ReadFile.Close()
                 Finally
                     If ReadFile IsNot Nothing Then
-                        DirectCast(ReadFile, IDisposable).Dispose()
+                        ReadFile.Dispose()
                     End If
                 End Try
             Catch ex1 As Exception When TypeOf ex1 Is IOException Or TypeOf ex1 Is UnauthorizedAccessException

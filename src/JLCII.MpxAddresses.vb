@@ -7,8 +7,7 @@ Partial Public Class JLCII
     Private Sub extRPMaffecting_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles extRPMaffecting.CheckedChanged
         ' When selb4 returns True the handler leaves before touching LSextrpm or calling showline.
         ' The same guard opens every address handler.
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         ' Only the values 4 and 0 are ever stored here.
         If extRPMaffecting.Checked = True Then LSextrpm = 4 Else LSextrpm = 0
         showline()
@@ -38,8 +37,7 @@ Partial Public Class JLCII
     ''' Assigns the ubat bus address, rejecting a duplicate and warning about 0 or 1.
     ''' </summary>
     Private Sub MPXubat_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXubat.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         ' Saved before parsing so a duplicate can be rolled back.
         Dim oldmsa As Integer = mpxubatval
         ' "-" maps to 16, which lies outside the 0 to 15 address range and marks the sensor as
@@ -76,8 +74,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 1 and skipping slot 1 in the scan.
     ''' </summary>
     Private Sub MPXimot_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXimot.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpximotval
         If MPXimot.Text = "-" Then mpximotval = 16 Else mpximotval = CInt(MPXimot.Text)
         mpxsensors(1) = mpximotval
@@ -97,8 +94,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 2 and skipping slot 2 in the scan.
     ''' </summary>
     Private Sub MPXrpmu_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXrpmu.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxrpmuval
         If MPXrpmu.Text = "-" Then mpxrpmuval = 16 Else mpxrpmuval = CInt(MPXrpmu.Text)
         mpxsensors(2) = mpxrpmuval
@@ -118,8 +114,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 3 and skipping slot 3 in the scan.
     ''' </summary>
     Private Sub MPXtpa_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXtpa.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxtpaval
         If MPXtpa.Text = "-" Then mpxtpaval = 16 Else mpxtpaval = CInt(MPXtpa.Text)
         mpxsensors(3) = mpxtpaval
@@ -139,8 +134,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 4 and skipping slot 4 in the scan.
     ''' </summary>
     Private Sub MPXcapa_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXcapa.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxcapaval
         If MPXcapa.Text = "-" Then mpxcapaval = 16 Else mpxcapaval = CInt(MPXcapa.Text)
         mpxsensors(4) = mpxcapaval
@@ -160,8 +154,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 5 and skipping slot 5 in the scan.
     ''' </summary>
     Private Sub MPXubec_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXubec.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxubecval
         If MPXubec.Text = "-" Then mpxubecval = 16 Else mpxubecval = CInt(MPXubec.Text)
         mpxsensors(5) = mpxubecval
@@ -181,8 +174,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 6 and skipping slot 6 in the scan.
     ''' </summary>
     Private Sub MPXibec_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXibec.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxibecval
         If MPXibec.Text = "-" Then mpxibecval = 16 Else mpxibecval = CInt(MPXibec.Text)
         mpxsensors(6) = mpxibecval
@@ -202,8 +194,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 7 and skipping slot 7 in the scan.
     ''' </summary>
     Private Sub MPXerpm_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXerpm.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxerpmval
         If MPXerpm.Text = "-" Then mpxerpmval = 16 Else mpxerpmval = CInt(MPXerpm.Text)
         mpxsensors(7) = mpxerpmval
@@ -223,8 +214,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 8 and skipping slot 8 in the scan.
     ''' </summary>
     Private Sub MPXt1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXt1.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxt1val
         If MPXt1.Text = "-" Then mpxt1val = 16 Else mpxt1val = CInt(MPXt1.Text)
         mpxsensors(8) = mpxt1val
@@ -244,8 +234,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 9 and skipping slot 9 in the scan.
     ''' </summary>
     Private Sub MPXt2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXt2.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxt2val
         If MPXt2.Text = "-" Then mpxt2val = 16 Else mpxt2val = CInt(MPXt2.Text)
         mpxsensors(9) = mpxt2val
@@ -265,8 +254,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 10 and skipping slot 10 in the scan.
     ''' </summary>
     Private Sub MPXt3_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXt3.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxt3val
         If MPXt3.Text = "-" Then mpxt3val = 16 Else mpxt3val = CInt(MPXt3.Text)
         mpxsensors(10) = mpxt3val
@@ -286,8 +274,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 11 and skipping slot 11 in the scan.
     ''' </summary>
     Private Sub MPXt4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXt4.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxt4val
         If MPXt4.Text = "-" Then mpxt4val = 16 Else mpxt4val = CInt(MPXt4.Text)
         mpxsensors(11) = mpxt4val
@@ -307,8 +294,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 12 and skipping slot 12 in the scan.
     ''' </summary>
     Private Sub MPXt5_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXt5.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxt5val
         If MPXt5.Text = "-" Then mpxt5val = 16 Else mpxt5val = CInt(MPXt5.Text)
         mpxsensors(12) = mpxt5val
@@ -328,8 +314,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 13 and skipping slot 13 in the scan.
     ''' </summary>
     Private Sub MPXTHR_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXTHR.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxthrval
         If MPXTHR.Text = "-" Then mpxthrval = 16 Else mpxthrval = CInt(MPXTHR.Text)
         mpxsensors(13) = mpxthrval
@@ -349,8 +334,7 @@ Partial Public Class JLCII
     ''' Same rules as MPXubat, using slot 14 and skipping slot 14 in the scan.
     ''' </summary>
     Private Sub MPXPWM_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MPXPWM.SelectedIndexChanged
-        Dim disallow As Boolean = selb4()
-        If disallow Then Exit Sub
+        If selb4() Then Exit Sub
         Dim oldmsa As Integer = mpxpwmval
         If MPXPWM.Text = "-" Then mpxpwmval = 16 Else mpxpwmval = CInt(MPXPWM.Text)
         mpxsensors(14) = mpxpwmval
