@@ -135,8 +135,8 @@ Partial Public Class JLCII
     Private Sub readconfig()
 
         Dim filename, rootdir As String
-        Dim ReadFile As FileStream
-        Dim SaveData As StreamReader
+        Dim InputFile As FileStream
+        Dim ReadData As StreamReader
         Dim di As System.IO.DriveInfo
         Dim drives() As DriveInfo
 
@@ -168,18 +168,18 @@ Partial Public Class JLCII
             filename = ReadCFG.FileName
 
             Try
-                ReadFile = New FileStream(filename, FileMode.Open, FileAccess.Read)
+                InputFile = New FileStream(filename, FileMode.Open, FileAccess.Read)
                 Try
-                    SaveData = New StreamReader(ReadFile)
+                    ReadData = New StreamReader(InputFile)
                     ' Only the first line of the file is taken and anything after it is ignored.
                     ' An empty file makes ReadLine return Nothing, so conflineRead can be Nothing
                     ' while didread still ends up True.
-                    conflineRead = SaveData.ReadLine()
-                    SaveData.Close()
-                    ReadFile.Close()
+                    conflineRead = ReadData.ReadLine()
+                    ReadData.Close()
+                    InputFile.Close()
                 Finally
-                    If ReadFile IsNot Nothing Then
-                        ReadFile.Dispose()
+                    If InputFile IsNot Nothing Then
+                        InputFile.Dispose()
                     End If
                 End Try
             Catch ex1 As Exception When TypeOf ex1 Is IOException Or TypeOf ex1 Is UnauthorizedAccessException

@@ -2,20 +2,20 @@ Partial Public Class JLCII
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Parses the comma-separated configuration line into the form. dummy counts the fields, and
-    ''' each field's meaning comes only from its position. Inserting or dropping a field shifts the
-    ''' meaning of every later one. Several fields read values set by earlier fields, so the order
-    ''' of the Case blocks is part of the format.
+    ''' Parses the comma-separated configuration line into the form. fieldnumber counts the
+    ''' fields, and each field's meaning comes only from its position. Inserting or dropping a
+    ''' field shifts the meaning of every later one. Several fields read values set by earlier
+    ''' fields, so the order of the Case blocks is part of the format.
     ''' </summary>
     Private Sub readline()
         Dim stoplen As Integer
-        Dim dummy As Integer = 0
+        Dim fieldnumber As Integer = 0
         Dim bcount As Integer = 0
         Dim i As Integer
         Dim JBT As Integer
         Dim sint As Integer
         Dim ExtTemp1is As Integer
-        Dim ExtTemp1is_mult_of_85 As Integer
+        Dim ExtTemp1is_volts As Integer
         Dim ExtTemp1is_remain As Integer
         Dim corr As Integer
         Dim temp2d As Integer
@@ -67,8 +67,8 @@ Partial Public Class JLCII
                 ' Restart at index 0 so the next field overwrites the buffer from the beginning.
                 bcount = 0
                 ' The field index selects the meaning. Indices with no Case are skipped, but they
-                ' still advance dummy.
-                Select Case dummy
+                ' still advance fieldnumber.
+                Select Case fieldnumber
 
                     ' 9600 always shows "JIVE". 38400 shows "CMT" only for jlogtype 999. Any other
                     ' value is shown as its raw text.
@@ -396,19 +396,19 @@ Partial Public Class JLCII
                     Case 17 'Ext. Temp1
                         ExtTemp1.Value = CInt(Val(tempstr))
                         ExtTemp1is = ExtTemp1.Value + 225
-                        ExtTemp1is_mult_of_85 = ExtTemp1is / 100
+                        ExtTemp1is_volts = ExtTemp1is / 100
 
-                        If ExtTemp1is_mult_of_85 * 100 > ExtTemp1.Value + 225 Then
-                            ExtTemp1is_mult_of_85 -= 1
+                        If ExtTemp1is_volts * 100 > ExtTemp1.Value + 225 Then
+                            ExtTemp1is_volts -= 1
                         End If
 
-                        ExtTemp1is_remain = ExtTemp1.Value + 225 - (ExtTemp1is_mult_of_85 * 100)
+                        ExtTemp1is_remain = ExtTemp1.Value + 225 - (ExtTemp1is_volts * 100)
 
-                        If ExtTemp1is_mult_of_85 * 100 + ExtTemp1is_remain > ExtTemp1.Value + 225 Then
+                        If ExtTemp1is_volts * 100 + ExtTemp1is_remain > ExtTemp1.Value + 225 Then
                             ExtTemp1is_remain -= 1
                         End If
 
-                        Voltage0.Text = ExtTemp1is_mult_of_85.ToString
+                        Voltage0.Text = ExtTemp1is_volts.ToString
                         Voltage00.Text = ExtTemp1is_remain.ToString
 
 
@@ -1156,7 +1156,7 @@ Partial Public Class JLCII
                 MaxSpeed.Value = maxspeedval
                 MinSpeed.Value = minspeedval
 
-                dummy = dummy + 1
+                fieldnumber = fieldnumber + 1
                 ' Without clearing, a shorter field would keep the trailing characters of a longer
                 ' field before it.
                 cleartempstr()
