@@ -5,10 +5,6 @@ Imports System.Math
 Partial Public Class JLCII
     Inherits System.Windows.Forms.Form
 
-#Region "globals"
-
-#End Region
-
     Private Sub ClearAlarms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearAlarms.Click
         ' When selb4() returns True, the guard, the resets and the config processing are all
         ' skipped.

@@ -31,7 +31,7 @@ Partial Public Class JLCII
     Dim jlogtypeselected As Boolean = True
     Dim started As Boolean = False
 
-#Region "kMySettlings"
+#Region "Settings"
     'Port and Settings
     Dim baud As Integer = 9600
     Dim smode As Integer = 0 ' set default setup mode

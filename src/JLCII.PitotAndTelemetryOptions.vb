@@ -1,8 +1,6 @@
 Partial Public Class JLCII
     Inherits System.Windows.Forms.Form
 
-    'Variables to hold contents of file + setup
-
 #Region "Picture boxes"
     Private Sub PictureBox27_Click(sender As Object, e As EventArgs) Handles PictureBox27.Click
         ' A click on any one of the three diagrams hides all five picture boxes, itself included.

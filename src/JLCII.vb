@@ -63,15 +63,6 @@ Partial Public Class JLCII
     Private conflineRead As String
     Private confline As String
 
-    '----------------------EX TEMP & RPM VARIABLES------------------------------------
-
-    '--------------------------------------------------------------------------------
-
-    '-----------SHOW WIRING INSTRUCTIONS------------------------------------
-    '-------------MAPPING OF MPXs ------------------------------------------
-
-    '---------------JLOG TYPE-------------------------------------------------
-
     '-------------COMbox and ftdibox sets------------------------------------------------------
     Private rememberedCOMuse As Integer
     Private rememberedftdispeed As Integer
@@ -81,10 +72,6 @@ Partial Public Class JLCII
     Private MeW As Integer
     Private MeH As Integer
 
-    '------------HoTT1-----------------
-
-    '------------------HSS---------------------------
-
     'From PitotV1x02:
     Private exttempsensors_last As String
 
@@ -93,16 +80,6 @@ Partial Public Class JLCII
 
     '-----------OptBytes----------
     Private SwENAstatus As Integer
-
-    '------------ FILES ---------------------
-
-    '------------ CVS ---------------------
-
-    '------------ GUI ---------------------
-
-    '------------CRITICAL ALARMS
-    '--------------ANCHOR ALARMS
-    '--------------19kBaud WARNING
 
     Private lastCOM As String
 
