@@ -13,7 +13,6 @@ Partial Public Class JLCII
         Dim bcount As Integer = 0
         Dim i As Integer
         Dim JBT As Integer
-        Dim sint As Integer
         Dim ExtTemp1is As Integer
         Dim ExtTemp1is_volts As Integer
         Dim ExtTemp1is_remain As Integer
@@ -296,7 +295,6 @@ Partial Public Class JLCII
                         ' -3.
                         corr = corr / 16
 
-                        sint = corr
                         If (CInt(Val(tempstr)) And &HF0) >= &H80 Then
                             corr *= -1
                         End If

@@ -9,12 +9,12 @@ Partial Public Class JLCII
     ''' </summary>
     Private Sub showline()
         Dim v1, v2, sensmod, e, mpxs, hdi, sensor As Integer
-        Dim i, np, om5, save, flag, ftdival, ssensor, TWIreg As Integer
+        Dim i, np, save, flag, ftdival, ssensor, TWIreg As Integer
         Dim fratio As Integer
         Dim R As Decimal
         Dim VC1, FR As Integer
         Dim VC2 As Decimal
-        Dim JetiConf, Tstr As String
+        Dim JetiConf As String
 
         If CT = 111 Or CT = 121 Or CT = 41 Or CT = 51 Then
             mAhPreWarnButton.Visible = True
@@ -353,7 +353,6 @@ Partial Public Class JLCII
                 End If
                 If VC1 < R Then VC2 = 100 * (R - VC1)
                 FR = CInt(VC2)
-                Tstr = R.ToString
                 If VC1 > 0 Then
                     R1.Value = VC1
                 End If
@@ -591,7 +590,6 @@ Partial Public Class JLCII
         End If
 
         'lmode concatenation
-        om5 = 0
         ' mpxs is built from lmode plus flag bits: 128 for IMC, 64 for BID, and &H20 for mAhpw on
         ' CT 111, 121, 41 and 51. The additions assume lmode keeps those bits clear.
         mpxs = lmode
