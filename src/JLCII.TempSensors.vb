@@ -596,13 +596,13 @@ Partial Public Class JLCII
         ' and locked, and LSextrpm goes to 0.
         If PPR = 0 Then
             motor = 0
-            rpmMot.Checked = 0
+            rpmMot.Checked = False
             BL = 0
-            rpmBL.Checked = 0
+            rpmBL.Checked = False
             rpmMot.Enabled = False
             rpmBL.Enabled = False
             rpmPoles.Enabled = False
-            extRPMaffecting.Checked = 0
+            extRPMaffecting.Checked = False
             extRPMaffecting.Enabled = False
             LSextrpm = 0
         Else
@@ -637,7 +637,7 @@ Partial Public Class JLCII
             ' Unchecking the motor also clears brushless and locks the pole selection.
             motor = 0
             BL = 0
-            rpmBL.Checked = 0
+            rpmBL.Checked = False
             rpmBL.Enabled = False
             rpmPoles.Enabled = False
         End If
