@@ -1,5 +1,5 @@
 ''' <summary>Jobs 19, 20, 23 and 26 to 29, and the load's error paths.</summary>
-Public Class MoreJobTests
+Public Class BoardHelpAndLoadErrorTests
 
     <Fact>
     Sub AddOnBoardOnTheDataBus()
