@@ -537,7 +537,6 @@ Partial Public Class JLCII
         ' voltagelimit1.
         If voltagelimit0 = 0 Then
             VolLimit1.Value = 0
-            VolLimit1.Value = 0
         End If
         Handle_ClearAlarms()
         showline()

@@ -122,7 +122,6 @@ Partial Public Class JLCII
         UbecDip.Enabled = True
         ubecdipflag = False
         ClearAlarms.Enabled = True
-        ClearAlarms.Enabled = True
         Label86.Visible = True
         pitotmsg = False
         ' pCT is cleared on every pass, so switching from a MEZON variant to any other variant
